@@ -185,6 +185,7 @@ Public Class clsDataLog
             If mFileFlag = True Then
                 ' False overwrites the whole file.
                 Using sw As StreamWriter = New StreamWriter(mPathName, False, mEncoding)
+                    sw.NewLine = vbCrLf
                     sw.WriteLine(mLogSettings.SaveFolder)
                     sw.WriteLine(mLogSettings.SaveMethod)
                     sw.WriteLine(mLogSettings.TimeStamp)
@@ -368,12 +369,11 @@ Public Class clsDataLog
                 Dim mSec As Integer
 
                 _date = mDateTime.ToString("yyyy/MM/dd")
-                ' Only the Hours, Minutes and Seconds parts are used, so whole days are dropped:
-                ' 25 hours after LogStart prints 01:00:00. The date is still today's date, not an
-                ' elapsed one.
+                ' The hours count whole days too: 25 hours after LogStart prints 25:00:00. The date
+                ' is still today's date, not an elapsed one.
                 mTimeSpan = mDateTime.Subtract(mStartDateTime)
 
-                mHour = mTimeSpan.Hours
+                mHour = mTimeSpan.Days * 24 + mTimeSpan.Hours
                 mMin = mTimeSpan.Minutes
                 mSec = mTimeSpan.Seconds
 

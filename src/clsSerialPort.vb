@@ -222,6 +222,7 @@ Public Class clsSerialPort
 
         If res Then
             Using sw As New IO.StreamWriter(params & dataFile, False, mEncoding)
+                sw.NewLine = CODE_RECVEND
 
                 ' Must stay in the same order that LoadSettings reads.
                 sw.WriteLine(mSerialPort.PortName)
@@ -280,7 +281,7 @@ Public Class clsSerialPort
                 RequestFinishMode()
                 mSerialPort.DiscardOutBuffer()
                 mSerialPort.DiscardInBuffer()
-                Dim discard As String = mSerialPort.ReadExisting()
+                Dim discard As String = If(0 < mSerialPort.BytesToRead, mSerialPort.ReadExisting(), "")
                 mSerialPort.Close()
             End If
         Catch ex As Exception
@@ -335,7 +336,7 @@ Public Class clsSerialPort
                         RequestFinishMode()
                         mSerialPort.DiscardOutBuffer()
                         mSerialPort.DiscardInBuffer()
-                        Dim discard As String = mSerialPort.ReadExisting()
+                        Dim discard As String = If(0 < mSerialPort.BytesToRead, mSerialPort.ReadExisting(), "")
                         mNoResponse = 0
                     Else
                         MessageBox.Show(mSerialPort.PortName & "のオープンに失敗しました。", "ポートオープンエラー", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

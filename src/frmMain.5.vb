@@ -32,11 +32,12 @@ Partial Public Class frmMain
             If fileExist Then
                 Using writer As New System.IO.StreamWriter(filePath & fileTitle, False, mEncoding)
                     With writer
-                        If mTextDeviceName(_index).Text = "" Then mTextDeviceName(_index).Text = INIT_FORM_DEVICENAME & _index
+                        .NewLine = ControlChars.CrLf
+                        If mTextDeviceName(_index).Text = "" Then mTextDeviceName(_index).Text = INIT_FORM_DEVICENAME & (_index + 1)
                         .WriteLine(mTextDeviceName(_index).Text)
-                        If mTextDisp1Name(_index).Text = "" Then mTextDisp1Name(_index).Text = INIT_FORM_DEVICENAME & _index
+                        If mTextDisp1Name(_index).Text = "" Then mTextDisp1Name(_index).Text = INIT_FORM_DISP1NAME
                         .WriteLine(mTextDisp1Name(_index).Text)
-                        If mTextDisp2Name(_index).Text = "" Then mTextDisp2Name(_index).Text = INIT_FORM_DEVICENAME & _index
+                        If mTextDisp2Name(_index).Text = "" Then mTextDisp2Name(_index).Text = INIT_FORM_DISP2NAME
                         .WriteLine(mTextDisp2Name(_index).Text)
                         .WriteLine(mNudMonitoring(_index).Value)
                         .WriteLine(mNudSendPeriod(_index).Value)
@@ -265,13 +266,13 @@ Partial Public Class frmMain
                 ' first reading starts clean.
                 mSerialPortCyc(_index).DiscardOutBuffer()
                 mSerialPortCyc(_index).DiscardInBuffer()
-                s = mSerialPortCyc(_index).ReadExisting()
+                s = If(0 < mSerialPortCyc(_index).BytesToRead, mSerialPortCyc(_index).ReadExisting(), "")
                 Call PortOpenReady(_index)
             Else
                 'port close
                 mSerialPortCyc(_index).DiscardOutBuffer()
                 mSerialPortCyc(_index).DiscardInBuffer()
-                s = mSerialPortCyc(_index).ReadExisting()
+                s = If(0 < mSerialPortCyc(_index).BytesToRead, mSerialPortCyc(_index).ReadExisting(), "")
                 mSerialPortCyc(_index).Close()
                 Call PortCloseEnd(_index)
             End If
@@ -701,7 +702,7 @@ Partial Public Class frmMain
             nowTime = System.DateTime.Now
             'SPAN
             spanTime = nowTime.Subtract(mRequestDateTime(_index))
-            spanTimeMS = spanTime.Seconds * 1000 + spanTime.Milliseconds
+            spanTimeMS = CInt(spanTime.TotalMilliseconds)
             If CInt(mNudSendPeriod(_index).Value) <= spanTimeMS Then
                 ' Advancing by exactly one period, rather than setting the time to now, keeps
                 ' requests on a fixed grid. With a 1000 ms period and a start at 0 ms, a check at

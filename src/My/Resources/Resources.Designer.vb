@@ -48,9 +48,9 @@ Namespace My.Resources
         '''<summary>
         '''  System.Drawing.Icon 型のローカライズされたリソースを検索します。
         '''</summary>
-        Friend ReadOnly Property icon_jfc() As System.Drawing.Icon
+        Friend ReadOnly Property icon_belrizo() As System.Drawing.Icon
             Get
-                Dim obj As Object = ResourceManager.GetObject("icon_jfc", resourceCulture)
+                Dim obj As Object = ResourceManager.GetObject("icon_belrizo", resourceCulture)
                 Return CType(obj, System.Drawing.Icon)
             End Get
         End Property
@@ -58,9 +58,9 @@ Namespace My.Resources
         '''<summary>
         '''  System.Drawing.Icon 型のローカライズされたリソースを検索します。
         '''</summary>
-        Friend ReadOnly Property icon_jst() As System.Drawing.Icon
+        Friend ReadOnly Property icon_garvirix() As System.Drawing.Icon
             Get
-                Dim obj As Object = ResourceManager.GetObject("icon_jst", resourceCulture)
+                Dim obj As Object = ResourceManager.GetObject("icon_garvirix", resourceCulture)
                 Return CType(obj, System.Drawing.Icon)
             End Get
         End Property
