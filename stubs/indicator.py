@@ -46,6 +46,7 @@ try:
             while b"\r" in buf:
                 command, buf = buf.split(b"\r", 1)
                 command = command.lstrip(b"\n")
+                print("command", command, flush=True)
                 if command == b"E":
                     os.write(master, b"E\r\n")
                 elif command == b"\x05" and interval is None:
