@@ -8,4 +8,4 @@ runner=${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools
 home=$(mktemp -d)
 trap 'rm -rf "$home"; pkill -f stubs/indicator.py || true' EXIT
 HOME=$home MONO_IOMAP=all LD_PRELOAD=$PWD/stubs/ptyioctl.so \
-  mono "$runner" tests/bin/Debug/net48/LoggerLite.Tests.dll -parallel none "$@"
+  timeout 900 mono "$runner" tests/bin/Debug/net48/LoggerLite.Tests.dll -parallel none "$@"
