@@ -14,7 +14,12 @@ Public Module Harness
     ''' <summary>Drops the shown form, the settings and the logs of the test before.</summary>
     Public Sub Reset()
         Dim frm = CType(Member(MyForms(), "m_frmMain"), frmMain)
-        If frm IsNot Nothing AndAlso Not frm.IsDisposed Then frm.Close()
+        ' closing closes the ports; a device that no longer answers shows its boxes
+        If frm IsNot Nothing AndAlso Not frm.IsDisposed Then
+            Using OnShown.MessageBoxes()
+                frm.Close()
+            End Using
+        End If
         SetMyForm(Nothing)
         If Directory.Exists(SettingsDir) Then Directory.Delete(SettingsDir, True)
         If Directory.Exists(LogDir) Then Directory.Delete(LogDir, True)

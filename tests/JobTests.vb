@@ -236,15 +236,16 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub MeasuringTime_ClosesThePortWhenItsTimerFires()
+    Public Sub MeasuringTime_ClosesThePortAfterThatTime()
         Using dev As New Indicator("/dev/ttyUSB1", "1,2" & vbLf)
             WritePort(0, "/dev/ttyUSB1")
             WriteSettings("FormSettings0.dat", "指示計1", "表示1", "表示2", "1", "100", "False", "False", "2000", "0", "True")
             Dim frm = ShowMain()
+            Dim opened = DateTime.Now
             Click(frm, "btnPortOpenN_Click", "btnPortOpen1")
             Assert.True(Member(frm, "mSerialPort")(0).IsOpen)
-            Run(frm, "timMonitoringN_Tick", 0)
-            Assert.False(Member(frm, "mSerialPort")(0).IsOpen)
+            Assert.True(WaitFor(Function() Not Member(frm, "mSerialPort")(0).IsOpen, 75)) ' one minute
+            Assert.InRange((DateTime.Now - opened).TotalSeconds, 59, 75)
             Assert.Equal("クローズ", Member(frm, "lblPortStatus1").Text)
         End Using
     End Sub
