@@ -4,9 +4,9 @@
 Links the pseudo-terminal's slave at PORT (e.g. /dev/ttyUSB0, a name the serial port
 list shows) and answers as the indicator does: each command ends in CR; "E" (mode end)
 is acknowledged with "E" CR LF, ENQ (0x05) with the next "reading1,reading2" line of
-READINGS CR LF, taken in turn and starting again at the top. A blank line in READINGS
-makes the device stay silent for that request. With --cyclic SECONDS the device sends
-the lines by itself at that interval instead.
+READINGS CR LF, taken in turn and starting again at the top ("#" lines are comments).
+A blank line in READINGS makes the device stay silent for that request. With --cyclic
+SECONDS the device sends the lines by itself at that interval instead.
 
 usage: indicator.py PORT READINGS [--cyclic SECONDS]
 """
@@ -17,7 +17,7 @@ signal.signal(signal.SIGTERM, lambda *_: sys.exit(0))
 port, readings_file = sys.argv[1], sys.argv[2]
 interval = float(sys.argv[4]) if len(sys.argv) > 4 and sys.argv[3] == "--cyclic" else None
 with open(readings_file, encoding="ascii") as f:
-    readings = [line.strip() for line in f]
+    readings = [line.strip() for line in f if not line.startswith("#")]
 if not readings:
     sys.exit("no readings in " + readings_file)
 
