@@ -51,6 +51,10 @@ Public Module Harness
         File.WriteAllText(Path.Combine(SettingsDir, name), String.Join(vbCrLf, lines) & vbCrLf, ShiftJis)
     End Sub
 
+    Public Sub WritePort(index As Integer, port As String)
+        WriteSettings("PortSettings" & index & ".dat", port, "9600", "8", "なし", "1", "なし")
+    End Sub
+
     Public Function ReadSettings(name As String) As String
         Return File.ReadAllText(Path.Combine(SettingsDir, name), ShiftJis)
     End Function

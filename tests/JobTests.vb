@@ -7,10 +7,6 @@ Public Class JobTests
         Reset()
     End Sub
 
-    Private Shared Sub WritePort(index As Integer, port As String)
-        WriteSettings("PortSettings" & index & ".dat", port, "9600", "8", "なし", "1", "なし")
-    End Sub
-
     <Fact>
     Public Sub Start_FillsGroupsFromSettingsFilesOrDefaults()
         WriteSettings("FormSettings0.dat", "炉A", "温度", "圧力", "5", "1000", "True", "False", "150", "-50", "True")

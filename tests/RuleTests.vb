@@ -7,10 +7,6 @@ Public Class RuleTests
         Reset()
     End Sub
 
-    Private Shared Sub WritePort(index As Integer, port As String)
-        WriteSettings("PortSettings" & index & ".dat", port, "9600", "8", "なし", "1", "なし")
-    End Sub
-
     <Fact>
     Public Sub SettingsFiles_BadNumbersAndMissingFieldsKeepTheDefaults()
         WriteSettings("FormSettings0.dat", "X", "p", "q", "abc", "99999", "True")
