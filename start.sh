@@ -10,8 +10,9 @@ pids=()
 trap 'kill "${pids[@]}" 2>/dev/null' EXIT
 for spec in "$@"; do
   port=${spec%%=*}; rest=${spec#*=}; file=${rest%%:*}
-  if [ "$rest" != "$file" ]; then set -- --cyclic "${rest#*:}"; else set --; fi
-  python3 stubs/indicator.py "$port" "$file" "$@" & pids+=($!)
+  cyclic=()
+  [ "$rest" = "$file" ] || cyclic=(--cyclic "${rest#*:}")
+  python3 stubs/indicator.py "$port" "$file" "${cyclic[@]}" & pids+=($!)
 done
 sleep 1
 MONO_IOMAP=all LD_PRELOAD="$PWD/stubs/ptyioctl.so" mono src/bin/Debug/net48/LoggerLite.exe

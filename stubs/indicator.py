@@ -29,11 +29,12 @@ os.symlink(os.ttyname(slave), port)
 print("indicator on", port, "->", os.ttyname(slave), flush=True)
 
 turn = 0
-def next_reading():
+def send_next_reading():
     global turn
     line = readings[turn % len(readings)]
     turn += 1
-    return line
+    if line:
+        os.write(master, line.encode("ascii") + b"\r\n")
 
 buf = b""
 due = time.monotonic() + (interval or 0)
@@ -50,13 +51,9 @@ try:
                 if command == b"E":
                     os.write(master, b"E\r\n")
                 elif command == b"\x05" and interval is None:
-                    reading = next_reading()
-                    if reading:
-                        os.write(master, reading.encode("ascii") + b"\r\n")
+                    send_next_reading()
         if interval and time.monotonic() >= due:
-            reading = next_reading()
-            if reading:
-                os.write(master, reading.encode("ascii") + b"\r\n")
+            send_next_reading()
             due += interval
 finally:
     if os.path.islink(port):

@@ -56,27 +56,23 @@ Public Class RuleTests
 
     <Fact>
     Public Sub DataLog_EachRunGetsANewFileOrContinuesOne()
-        Dim frm = ShowMain()
-        Dim log As clsDataLog = Member(frm, "mDataLog")(0)
-        log.LogStart("h")
-        log.WriteData("1,2")
-        Thread.Sleep(1100)
-        log.LogStart("h")
-        log.WriteData("3,4")
-        Dim files = LogFiles()
+        ' two runs of device 1's log, a second apart, with the save method given
+        Dim twoRuns = Function(saveMethod As Integer) As String()
+                          Reset()
+                          Dim log As clsDataLog = Member(ShowMain(), "mDataLog")(0)
+                          log.SaveMethod = saveMethod
+                          log.LogStart("h")
+                          log.WriteData("1,2")
+                          Thread.Sleep(1100)
+                          log.LogStart("h")
+                          log.WriteData("3,4")
+                          Return LogFiles()
+                      End Function
+        Dim files = twoRuns(0)
         Assert.Equal(2, files.Length)
         Assert.Matches("^1,.*,3,4$", LogLines(files(1))(1))
 
-        Reset()
-        frm = ShowMain()
-        log = Member(frm, "mDataLog")(0)
-        log.SaveMethod = 1
-        log.LogStart("h")
-        log.WriteData("1,2")
-        Thread.Sleep(1100)
-        log.LogStart("h")
-        log.WriteData("3,4")
-        Dim lines = LogLines(LogFiles().Single())
+        Dim lines = LogLines(twoRuns(1).Single())
         Assert.Equal(4, lines.Length)
         Assert.Equal("h", lines(2))
         Assert.Matches("^2,.*,3,4$", lines(3))
