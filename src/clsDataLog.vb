@@ -291,13 +291,15 @@ Public Class clsDataLog
                 ' Everytime
                 CreateFileTitle(mFileTitle)
                 mDataCount = 0
+                mFileNum = 1
             Else
                 ' NotEverytime
                 If mFileTitle = "" Then CreateFileTitle(mFileTitle)
             End If
 
-            ' This sets mFileName, which WriteData writes to.
-            mLogStartFlag = CheckFileName(mFileTitle, mLogSettings.SaveFolder, mFileExt, mFileName)
+            ' This sets mFileName, which WriteData writes to: the file of the current number, so a
+            ' continued log goes on in its last -N file.
+            mLogStartFlag = CheckFileName(If(mFileNum > 1, mFileTitle & "-" & mFileNum.ToString, mFileTitle), mLogSettings.SaveFolder, mFileExt, mFileName)
 
             If _title <> "" Then
                 If mLogStartFlag = True Then

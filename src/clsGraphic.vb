@@ -42,6 +42,8 @@ Public Class clsGraphic
 
     'データ格納時のインデックス
     Private mEntryIndex As Integer = 0
+    ' True once the write index has wrapped, so the whole buffer holds entries.
+    Private mWrapped As Boolean = False
 
     'アラームコンパレータ
     Private mComparator1 As Double
@@ -116,6 +118,7 @@ Public Class clsGraphic
             ' written.
             If MAX_DATA_COUNT <= mEntryIndex Then
                 mEntryIndex = 0
+                mWrapped = True
             End If
 
             ' Non-numeric input is stored as 0, and the slot still advances, so every call takes
@@ -198,12 +201,14 @@ Public Class clsGraphic
 
             ' With fewer entries than pixels, draw from slot 0. Otherwise draw only the newest
             ' Width entries, one per pixel. Example: Width 300 and 1000 entries give itmp 700, and
-            ' 299 segments join entries 700 to 999.
-            If mEntryIndex < mGraphArea.Width Then
+            ' 299 segments join entries 700 to 999. After a wrap the newest entries run on from the
+            ' end of the buffer: index 5 gives itmp 9705.
+            If mEntryIndex < mGraphArea.Width AndAlso Not mWrapped Then
                 itmp = 0
                 points = mEntryIndex - 2
             Else
                 itmp = mEntryIndex - mGraphArea.Width
+                If itmp < 0 Then itmp += MAX_DATA_COUNT
                 points = mGraphArea.Width - 2
             End If
 
@@ -331,6 +336,7 @@ Public Class clsGraphic
         Array.Clear(mDrawData2, 0, mDrawData2.Length)
         ' With the index at 0, the next EntryData writes slot 0 again.
         mEntryIndex = 0
+        mWrapped = False
     End Sub
 
     Public Property Comparator1 As Double

@@ -286,6 +286,8 @@ Public Class clsSerialPort
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, mMyName & " Err:clsSerialPort.PortOpen", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            ' A device that no longer takes the mode end command still has its port released.
+            mSerialPort.Close()
         End Try
 
         ' Returns the open state, so True means the port is still open.
@@ -318,9 +320,10 @@ Public Class clsSerialPort
 
             If res Then
                 If Not mSerialPort.IsOpen Then
+                    idx = 0
                     Do
                         StartTime = DateTime.Now
-                        StartTime.AddMilliseconds(100)
+                        StartTime = StartTime.AddMilliseconds(100)
                         mSerialPort.Open()
                         Do
                             If mSerialPort.IsOpen Then
@@ -347,6 +350,7 @@ Public Class clsSerialPort
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, mMyName & " Err:clsSerialPort.PortOpen", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            res = False
         End Try
 
         Return res

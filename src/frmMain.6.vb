@@ -312,7 +312,8 @@ Partial Public Class frmMain
         mRecvBuff(_index) = mRecvBuff(_index) & _recv
         ' InStrRev finds the last CRLF, so several complete lines that arrived together are passed
         ' on as one string still joined by CRLF. For example, a buffer of "1.23,4.56" & vbCrLf
-        ' gives _cr = 10 and _data = "1.23,4.56".
+        ' gives _cr = 10 and _data = "1.23,4.56". What follows the last CRLF stays in the buffer
+        ' for the next read.
         _cr = InStrRev(mRecvBuff(_index), vbCrLf)
         If 0 < _cr Then
             '文字列が1行分相当そろったかどうか
@@ -326,7 +327,7 @@ Partial Public Class frmMain
             Else
                 Call DataRequestSub(_index, _data)
             End If
-            mRecvBuff(_index) = ""
+            mRecvBuff(_index) = Mid(mRecvBuff(_index), _cr + 2)
         End If
 
     End Sub

@@ -38,7 +38,7 @@ Public Class frmPortSettings
                     cmbComPort.Items.Add(sComPort)
                 Next
             Else
-                ' This placeholder is a real item, so choosing it writes it to PortName.
+                ' This placeholder is a real item, but OK writes only a listed port to PortName.
                 cmbComPort.Items.Add("Port not found")
             End If
 
@@ -53,7 +53,7 @@ Public Class frmPortSettings
             'Set for combo box COMPort
             For i = 0 To cmbComPort.Items.Count - 1
                 ' Each box stays unselected when no item matches, and OK then writes that box's
-                ' empty Text back.
+                ' empty Text back; an empty port box keeps the port name.
                 If cmbComPort.Items.Item(i).ToString = mSerialPort.PortName Then
                     cmbComPort.SelectedIndex = i
                     Exit For
@@ -109,7 +109,7 @@ Public Class frmPortSettings
 
     Private Sub btnPortSettingsOK_Click(sender As Object, e As EventArgs) Handles btnPortSettingsOK.Click
         Try
-            mSerialPort.PortName = cmbComPort.Text
+            If SerialPort.GetPortNames().Contains(cmbComPort.Text) Then mSerialPort.PortName = cmbComPort.Text
             mSerialPort.BaudRate = cmbBaudRate.Text
             mSerialPort.DataBits = cmbDataBits.Text
             mSerialPort.ParityName = cmbParity.Text

@@ -152,6 +152,10 @@ Public Class JobTests
             Dim graph = Member(frm, "mGraphic")(0)
             Assert.Equal(1, Member(graph, "mEntryIndex"))
             Assert.Equal(7.5, Member(graph, "mDrawData1")(0))
+            ' a read that ends inside the next line keeps that part for the next read
+            Run(frm, "DataReceivedSub", 0, "1,2" & vbCrLf & "3.")
+            Run(frm, "DataReceivedSub", 0, "25,4" & vbCrLf)
+            Assert.Equal("3.25", Member(frm, "lblDsp1Value1").Text)
             Click(frm, "btnPortOpenN_Click", "btnPortOpen1")
             Assert.False(port.IsOpen)
         End Using
@@ -229,6 +233,13 @@ Public Class JobTests
         ' the second reading (40) is drawn at 60 - 40 = 20 of 50 units from the top
         Dim y = CInt(image.Height * 20 / 50)
         Assert.True(Enumerable.Range(y - 2, 5).Any(Function(py) image.GetPixel(1, py).ToArgb() = Color.DarkOrange.ToArgb()))
+        ' past the 10000 kept readings the newest still fill the width
+        For i = 1 To 10000
+            graph.EntryData("40", "50", "")
+        Next
+        Enter(frm, "txtGrAreaH", "60")
+        image = Member(frm, "picGraph").Image
+        Assert.True(Enumerable.Range(y - 2, 5).Any(Function(py) image.GetPixel(image.Width \ 2, py).ToArgb() = Color.DarkOrange.ToArgb()))
     End Sub
 
     <Fact>
