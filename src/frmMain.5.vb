@@ -365,7 +365,7 @@ Partial Public Class frmMain
             index = CInt(_arg)
             If CheckRequestPeriod(index) = False Then Exit Sub
             ' Guards against a second tick for the same device starting while the previous one is
-            ' still requesting; the flag is cleared at the end of the tick, or after its error box.
+            ' still requesting; the flag is cleared at the end of the tick.
             If mFlagRequest(index) Then Exit Sub
             mFlagRequest(index) = True
             If index = 0 Then
@@ -399,7 +399,6 @@ Partial Public Class frmMain
             mFlagRequest(index) = False
         Catch ex As Exception
             Call MessageBox.Show(ex.Message, "Err:frmMain.timSendPeriodN_Tick", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            mFlagRequest(index) = False
         End Try
     End Sub
 

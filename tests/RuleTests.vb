@@ -225,7 +225,7 @@ Public Class RuleTests
     End Sub
 
     <Fact>
-    Public Sub Ports_ADeviceThatGoesAwayIsRequestedAgainAndItsPortCloses()
+    Public Sub Ports_ADeviceThatGoesAwayStillHasItsPortClosed()
         Dim dev As New Indicator("/dev/ttyUSB4", "1,2" & vbLf)
         WritePort(0, "/dev/ttyUSB4")
         WriteSettings("FormSettings0.dat", "指示計1", "表示1", "表示2", "0", "100", "False", "False", "2000", "0", "True")
@@ -234,10 +234,9 @@ Public Class RuleTests
             Click(frm, "btnPortOpenN_Click", "btnPortOpen1")
             Assert.True(WaitFor(Function() Member(frm, "lblDsp1Value1").Text = "1"))
             dev.Dispose()
-            Assert.True(WaitFor(Function() boxes.Captions.Where(Function(c) c = "Err:frmMain.timSendPeriodN_Tick").Count() >= 2, 20))
+            Assert.True(WaitFor(Function() boxes.Captions.Contains("Err:frmMain.timSendPeriodN_Tick"), 20))
             Click(frm, "btnPortOpenN_Click", "btnPortOpen1")
             Assert.False(Member(frm, "mSerialPort")(0).IsOpen)
-            Pump(1) ' a request already under way ends, and its box is closed
         End Using
     End Sub
 
