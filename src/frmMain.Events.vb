@@ -194,7 +194,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Function PortOpenEnq(ByVal _index As Integer, Optional ByVal _close As Boolean = False) As Boolean
-        Dim syncChecked(7) As Boolean
+        Dim syncChecked(MAX_DEVICE_INDEX) As Boolean
         Dim i As Integer
         Dim ret As Boolean = False
         ' Without _close this toggles: a closed port opens and an open port closes.
@@ -209,7 +209,7 @@ Partial Public Class frmMain
         ' Opening or closing device 0 carries over to every synced device 1–7, and syncChecked
         ' records which devices need their controls updated.
         If _index = 0 Then
-            For i = 1 To 7
+            For i = 1 To MAX_DEVICE_INDEX
                 If mCheckSynchronous(i).Checked Then
                     If mSerialPort(_index).IsOpen Then
                         If mSerialPort(i).IsOpen Then
@@ -230,7 +230,7 @@ Partial Public Class frmMain
                 End If
             Next i
         End If
-        For i = 0 To 7
+        For i = 0 To MAX_DEVICE_INDEX
             If syncChecked(i) Then Call PortOpenAfter(i)
         Next i
         ' Returns the result of the last open or close done, not only the one for _index.
@@ -371,7 +371,7 @@ Partial Public Class frmMain
             If index = 0 Then
                 ' Device 0's tick also polls every device whose sync box is checked, going from 7
                 ' down to 0, so device 0 is requested last.
-                For i = 7 To 0 Step -1
+                For i = MAX_DEVICE_INDEX To 0 Step -1
                     If mCheckSynchronous(i).Checked Or i = index Then
                         If mSerialPort(i).IsOpen Then
                             ' The tick runs on a timer thread, so each request is marshalled to
@@ -427,7 +427,7 @@ Partial Public Class frmMain
     Private Sub tabMain_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tabMain.SelectedIndexChanged
         Dim selectedIndex, i As Integer
         ' Tag "2" marks the graph tab. The device list is rebuilt each time that tab is shown.
-        If tabMain.TabPages(tabMain.SelectedIndex).Tag = "2" Then
+        If tabMain.TabPages(tabMain.SelectedIndex).Tag = TABPAGE_GRAPHIC_TAG Then
             selectedIndex = cmbDeviceName.SelectedIndex
             While 0 < cmbDeviceName.Items.Count
                 cmbDeviceName.Items.RemoveAt(0)
@@ -586,7 +586,7 @@ Partial Public Class frmMain
                     If mCheckRequest(_index).Checked AndAlso 0 < mNudMonitoring(_index).Value Then
                         ' Monitoring is entered in minutes: 5 gives 300000 ms. When that timer
                         ' fires, the port is closed.
-                        mTimerMonitoring(_index).TTRun(CInt(mNudMonitoring(_index).Value * 1000 * 60), -1)
+                        mTimerMonitoring(_index).TTRun(CInt(mNudMonitoring(_index).Value * 1000 * RATE_MINTOSEC), -1)
                     Else
                         mTimerMonitoring(_index).TTStop()
                     End If
@@ -615,7 +615,7 @@ Partial Public Class frmMain
             ' Starting device 0 locks every sync box.
             If _start Then
                 If _index = 0 Then
-                    For i As Integer = 0 To 7
+                    For i As Integer = 0 To MAX_DEVICE_INDEX
                         mCheckSynchronous(i).Enabled = endStart
                     Next i
                 Else
@@ -626,7 +626,7 @@ Partial Public Class frmMain
                 ' closed, and only if device 0 is in request mode.
                 If _index = 0 Then
                     mCheckSynchronous(_index).Enabled = endStart
-                    For i As Integer = 1 To 7
+                    For i As Integer = 1 To MAX_DEVICE_INDEX
                         If mSerialPort(i).IsOpen = False AndAlso _
                            mSerialPortCyc(i).IsOpen = False Then
                             mCheckSynchronous(i).Enabled = mCheckRequest(0).Checked
@@ -660,7 +660,7 @@ Partial Public Class frmMain
                 ' "X"/"Y" and synced device "B" with "P"/"Q" gives the header "No,日付,時間,A X,A Y,B
                 ' P,B Q".
                 If _index = 0 Then
-                    For i = 1 To 7
+                    For i = 1 To MAX_DEVICE_INDEX
                         If mDataLog(i).Synchronous AndAlso mCheckDataLog(i).Checked Then
                             columns = New String(8) {t, ",", mTextDeviceName(i).Text, " ", mTextDisp1Name(i).Text, ",", mTextDeviceName(i).Text, " ", mTextDisp2Name(i).Text}
                             t = String.Concat(columns)
@@ -722,14 +722,14 @@ Partial Public Class frmMain
         If _index < 0 Then Exit Sub
         If mSerialPort(_index).IsOpen Then
             ' Once NoResponse reaches 3, the port is closed instead of sending another request.
-            If mSerialPort(_index).NoResponse < 3 Then
+            If mSerialPort(_index).NoResponse < ERR_NO_RESPONSE Then
                 ret = mSerialPort(_index).RequestData(recvStr, -1)
                 If ret Then
                     Call DataRequestSub(_index, recvStr)
                 Else
                     ' The failed request may be the one that raised NoResponse to 3, so it is
                     ' checked again here to close the port at once.
-                    If 3 <= mSerialPort(_index).NoResponse Then
+                    If ERR_NO_RESPONSE <= mSerialPort(_index).NoResponse Then
                         'response check
                         Call PortOpen(_index, True)
                     End If
@@ -748,7 +748,7 @@ Partial Public Class frmMain
         ' LogTiming 1 logs only when mLogDateTime is reached and then steps it by LogInterval
         ' minutes. With a base of 10:00 and an interval of 5, the next write is due at 10:05. Any
         ' other value logs every reading.
-        If mDataLog(_index).LogTiming = 1 Then
+        If mDataLog(_index).LogTiming = clsDataLog.LOGTIMING_FREE Then
             If mLogDateTime(_index) <= System.DateTime.Now Then
                 mLogDateTime(_index) = mLogDateTime(_index).AddMinutes(CDbl(mDataLog(_index).LogInterval))
                 timeNow = WriteLog(_index) 'Data Log
@@ -760,7 +760,7 @@ Partial Public Class frmMain
         End If
         ' GraphSync 0 plots every reading. Otherwise a point is plotted only when a log line was
         ' written, and it uses the same timestamp WriteLog returned.
-        If mDataLog(_index).GraphSync = 0 Then
+        If mDataLog(_index).GraphSync = clsDataLog.GRAPHSYNC_GET Then
             Call DrawGraph(_index, timeNow) 'Graph Draw
         Else
             If ret = True Then

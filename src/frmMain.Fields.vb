@@ -16,48 +16,48 @@ Partial Public Class frmMain
     Private mEncoding As System.Text.Encoding = System.Text.Encoding.GetEncoding(ENCODE_SHIFTJIS)
 
     'シリアルポート用オブジェクト
-    Private mSerialPort(7) As clsSerialPort
+    Private mSerialPort(MAX_DEVICE_INDEX) As clsSerialPort
     ''' <summary>
-    ''' In VB the (7) is the upper bound, so each per-device array holds eight entries, indices 0 to
-    ''' 7.
+    ''' In VB the (MAX_DEVICE_INDEX) is the upper bound, so each per-device array holds MAX_DEVICE
+    ''' entries, indices 0 to MAX_DEVICE_INDEX.
     ''' </summary>
-    Private mSerialPortCyc(7) As System.IO.Ports.SerialPort
+    Private mSerialPortCyc(MAX_DEVICE_INDEX) As System.IO.Ports.SerialPort
 
 
-    Private mDataLog(7) As clsDataLog
-    Private mGraphic(7) As clsGraphic
-    Private mTimerMonitoring(7) As clsThreadTimer
-    Private mTimerSendPeriod(7) As clsThreadTimer
+    Private mDataLog(MAX_DEVICE_INDEX) As clsDataLog
+    Private mGraphic(MAX_DEVICE_INDEX) As clsGraphic
+    Private mTimerMonitoring(MAX_DEVICE_INDEX) As clsThreadTimer
+    Private mTimerSendPeriod(MAX_DEVICE_INDEX) As clsThreadTimer
 
     'コントロールの配列
-    Private mMenuPortSettings(7) As ToolStripItem
-    Private mMenuLogSettings(7) As ToolStripItem
-    Private mButtonPortOpen(7) As Button
-    Private mLabelDisplay1(7) As Label
-    Private mLabelDisplay2(7) As Label
-    Private mLabelPortName(7) As Label
-    Private mLabelStatus(7) As Label
-    Private mNudSendPeriod(7) As NumericUpDown
-    Private mNudMonitoring(7) As NumericUpDown
-    Private mCheckDataLog(7) As CheckBox
-    Private mCheckSynchronous(7) As CheckBox
-    Private mCheckRequest(7) As CheckBox
-    Private mGroupDevice(7) As GroupBox
-    Private mTextDeviceName(7) As TextBox
-    Private mTextDisp1Name(7) As TextBox
-    Private mTextDisp2Name(7) As TextBox
+    Private mMenuPortSettings(MAX_DEVICE_INDEX) As ToolStripItem
+    Private mMenuLogSettings(MAX_DEVICE_INDEX) As ToolStripItem
+    Private mButtonPortOpen(MAX_DEVICE_INDEX) As Button
+    Private mLabelDisplay1(MAX_DEVICE_INDEX) As Label
+    Private mLabelDisplay2(MAX_DEVICE_INDEX) As Label
+    Private mLabelPortName(MAX_DEVICE_INDEX) As Label
+    Private mLabelStatus(MAX_DEVICE_INDEX) As Label
+    Private mNudSendPeriod(MAX_DEVICE_INDEX) As NumericUpDown
+    Private mNudMonitoring(MAX_DEVICE_INDEX) As NumericUpDown
+    Private mCheckDataLog(MAX_DEVICE_INDEX) As CheckBox
+    Private mCheckSynchronous(MAX_DEVICE_INDEX) As CheckBox
+    Private mCheckRequest(MAX_DEVICE_INDEX) As CheckBox
+    Private mGroupDevice(MAX_DEVICE_INDEX) As GroupBox
+    Private mTextDeviceName(MAX_DEVICE_INDEX) As TextBox
+    Private mTextDisp1Name(MAX_DEVICE_INDEX) As TextBox
+    Private mTextDisp2Name(MAX_DEVICE_INDEX) As TextBox
 
 
     'データ要求フラグの配列
-    Private mFlagRequest(7) As Boolean
-    Private mRequestDateTime(7) As DateTime
+    Private mFlagRequest(MAX_DEVICE_INDEX) As Boolean
+    Private mRequestDateTime(MAX_DEVICE_INDEX) As DateTime
 
     '受信データ用配列
     Private mReceiveData(15) As String
-    Private mRecvBuff(7) As String
+    Private mRecvBuff(MAX_DEVICE_INDEX) As String
 
     'ログ書込用Date/Time配列
-    Private mLogDateTime(7) As DateTime
+    Private mLogDateTime(MAX_DEVICE_INDEX) As DateTime
 
     Public Sub New()
         InitializeComponent()

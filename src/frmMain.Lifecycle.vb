@@ -12,8 +12,7 @@ Partial Public Class frmMain
         ' mSubPath into every settings file path.
         Try
             '--- Init reserve
-            Dim value As Integer = 0
-            If value = 1 Then
+            If APP_INDEX = APP_INDEX_GARVIRIX Then
                 ' for GARVIRIX
                 mSubPath = FILEPATH_GARVIRIX
                 Me.Icon = My.Resources.icon_garvirix
@@ -36,7 +35,7 @@ Partial Public Class frmMain
             Dim i As Integer
             ' InitSettings runs before LoadSettings so that any value the file lacks keeps its
             ' default.
-            For i = 0 To 7
+            For i = 0 To MAX_DEVICE_INDEX
                 ' default settings
                 Call InitSettings(i)
 
@@ -52,7 +51,7 @@ Partial Public Class frmMain
             Next i
 
             ' enable master
-            For i = 1 To 7
+            For i = 1 To MAX_DEVICE_INDEX
                 ' Devices 2 to 8 can only sync while device 1 has its request box checked. This
                 ' runs after every LoadSettings, so it overrides sync values read from the files.
                 mCheckSynchronous(i).Enabled = mCheckRequest(0).Checked
@@ -80,10 +79,10 @@ Partial Public Class frmMain
 
         '--- Init all ports
         Dim i As Integer
-        For i = 0 To 7
+        For i = 0 To MAX_DEVICE_INDEX
             ' Only devices 1 to 4 are shown. FormClosing uses Enabled to decide which devices to
             ' save, so devices 5 to 8 are never saved.
-            If i < 4 Then
+            If i < ENABLE_DEVICE_NUMBER Then
                 ena = True
             Else
                 ena = False
@@ -99,7 +98,7 @@ Partial Public Class frmMain
         Next i
 
         '--- monitor tab
-        tabMain.TabPages.RemoveAt(1)
+        tabMain.TabPages.RemoveAt(TABPAGE_MONITOR2)
     End Sub
 
     Private Sub frmMain_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -136,7 +135,7 @@ Partial Public Class frmMain
 
             ' Entry i of every array must be the control whose suffix is i + 1. Other code indexes
             ' all arrays by the same device number.
-            For i As Integer = 0 To 7
+            For i As Integer = 0 To MAX_DEVICE_INDEX
                 param(0) = i
                 ' The handler is named by a string, so the compiler does not check that the method
                 ' exists.
@@ -306,7 +305,7 @@ Partial Public Class frmMain
     Private Sub CreateInstance()
         ' create serial port, data log, graphic instance
         Try
-            For i As Integer = 0 To 7
+            For i As Integer = 0 To MAX_DEVICE_INDEX
                 ' The instances get the name text as it stands now, before InitSettings and
                 ' LoadSettings change it.
                 mSerialPort(i) = New clsSerialPort(i, mTextDeviceName(i).Text)
@@ -326,10 +325,10 @@ Partial Public Class frmMain
         mTextDisp2Name(_index).Text = INIT_FORM_DISP2NAME
         ' NumericUpDown throws if a value falls outside its Minimum to Maximum range. The defaults
         ' 0 and 500 must fit both controls.
-        mNudMonitoring(_index).Value = 0
-        mNudSendPeriod(_index).Value = 500
-        mCheckDataLog(_index).Checked = False
-        mCheckSynchronous(_index).Checked = False
+        mNudMonitoring(_index).Value = INIT_FORM_MONITORING
+        mNudSendPeriod(_index).Value = INIT_FORM_SENDPERIOD
+        mCheckDataLog(_index).Checked = INIT_FORM_DATALOG
+        mCheckSynchronous(_index).Checked = INIT_FORM_SYNCHRONOUS
     End Sub
 
     Private Function LoadSettings(ByVal _index As Integer) As Boolean

@@ -91,7 +91,7 @@ Partial Public Class frmMain
                     '送信側の値をセット
                     _write = mLabelDisplay1(_index).Text & "," & mLabelDisplay2(_index).Text
                     ' Ports 1 to 7 are fixed here, so every per-port array needs eight entries.
-                    For _i = 1 To 7
+                    For _i = 1 To MAX_DEVICE_INDEX
                         If mDataLog(_i).Synchronous Then
                             If mCheckDataLog(_i).Checked Then
                                 '対象モジュールの値をセット
@@ -141,7 +141,7 @@ Partial Public Class frmMain
             If _index = 0 Then
                 '送信データに関する処理
                 mGraphic(_index).EntryData(mLabelDisplay1(_index).Text, mLabelDisplay2(_index).Text, _time)
-                For _i = 1 To 7
+                For _i = 1 To MAX_DEVICE_INDEX
                     If mDataLog(_i).Synchronous Then
                         mGraphic(_i).EntryData(mLabelDisplay1(_i).Text, mLabelDisplay2(_i).Text, _time)
                     End If
@@ -155,7 +155,7 @@ Partial Public Class frmMain
             End If
             ' The graph is redrawn only while the graph tab is shown and the combo's index equals
             ' the port index, so the combo items must be in port order 0 to 7.
-            If Me.tabMain.TabPages(Me.tabMain.SelectedIndex).Tag = "2" Then
+            If Me.tabMain.TabPages(Me.tabMain.SelectedIndex).Tag = TABPAGE_GRAPHIC_TAG Then
                 'グラフ表示タブが表示中の場合
                 If Me.cmbDeviceName.SelectedIndex = _index Then
                     '選択中の送信元のデータの場合、表示中のデバイスと比較してみて一致したら
@@ -210,7 +210,7 @@ Partial Public Class frmMain
 
         If _index = 0 Then
             'チェックマークが外されたときのみ、同期測定も無効する
-            For _i = 1 To 7
+            For _i = 1 To MAX_DEVICE_INDEX
                 ' Ports already open keep their synchronous setting. Only closed ports 1 to 7
                 ' follow port 0's request check, and unchecking it also clears their synchronous
                 ' check.
