@@ -105,18 +105,18 @@ Public Class clsDataLog
     Private Function LoadSettings() As Boolean
         Dim mErr As Boolean = False
 
-        Dim mFileName As String
+        Dim fileName As String
         Dim LoadFileName As String
 
         ' One settings file per index, e.g. index 2 gives LogSettings2.dat.
-        mFileName = FILETITLE_SETTINGS & mMyIndex & FILEEXT_SETTINGS
+        fileName = FILETITLE_SETTINGS & mMyIndex & FILEEXT_SETTINGS
         LoadFileName = ""
 
         Try
             LoadFileName = mMainPath
             If Not Right(LoadFileName, 1) = "\" Then LoadFileName &= "\"
             ' mSubPath is joined straight to the file name, so it must end in a separator.
-            LoadFileName &= mSubPath & mFileName
+            LoadFileName &= mSubPath & fileName
 
             If File.Exists(LoadFileName) Then
                 Dim LoadStr As String = ""
@@ -157,7 +157,7 @@ Public Class clsDataLog
                 mErr = True
             End If
         Catch ex As Exception
-            MessageBox.Show(ex.Message, mFileName & " Err:clsDataLog.LoadSettings", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show(ex.Message, fileName & " Err:clsDataLog.LoadSettings", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
         LoadSettings = mErr
     End Function
@@ -165,14 +165,14 @@ Public Class clsDataLog
     Public Sub SaveSettings()
         Dim mFileFlag As Boolean = False
         Dim mSaveFile As String = ""
-        Dim mFileName As String = FILETITLE_SETTINGS & mMyIndex & FILEEXT_SETTINGS
+        Dim fileName As String = FILETITLE_SETTINGS & mMyIndex & FILEEXT_SETTINGS
         Dim mPathName As String = ""
 
         Try
             mSaveFile = mMainPath
             If Not Right(mSaveFile, 1) = "\" Then mSaveFile &= "\"
             mSaveFile &= mSubPath
-            mPathName = mSaveFile & mFileName
+            mPathName = mSaveFile & fileName
 
             mFileFlag = File.Exists(mPathName)
 
@@ -320,11 +320,10 @@ Public Class clsDataLog
     End Function
 
     Public Function WriteData(ByVal _dataCsv As String) As String
-        Dim mTimeStamp As String = ""
         Dim mDate As String = ""
         Dim mTime As String = ""
 
-        Dim mFileTitle As String = ""
+        Dim fileTitle As String = ""
 
         ' Returns an empty string on failure, otherwise the date and time written to the row.
         WriteData = ""
@@ -346,10 +345,9 @@ Public Class clsDataLog
             ' and so on; with title T the next files are T-2.csv, T-3.csv.
             If (mDataCount Mod MAX_DATA_COUNT = 0) Then
                 mFileNum += 1
-                ' Me. is needed because the local mFileTitle hides the field; the base title stays
-                ' unchanged so suffixes never stack.
-                mFileTitle = Me.mFileTitle & "-" & mFileNum.ToString
-                CheckFileName(mFileTitle, mLogSettings.SaveFolder, mFileExt, mFileName)
+                ' The base title stays unchanged so suffixes never stack.
+                fileTitle = mFileTitle & "-" & mFileNum.ToString
+                CheckFileName(fileTitle, mLogSettings.SaveFolder, mFileExt, mFileName)
             End If
 
         Catch ex As Exception
@@ -359,8 +357,6 @@ Public Class clsDataLog
     End Function
 
     Public Sub GetTimeStamp(ByRef _date As String, ByRef _time As String)
-        Dim mTimeStamp As String = ""
-
         Dim mDateTime As System.DateTime = System.DateTime.Now
         Dim mTimeSpan As TimeSpan
 

@@ -183,13 +183,12 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub PortOpen(ByVal _index As Integer, Optional ByVal _close As Boolean = False)
-        Dim ret1, ret2 As Boolean
         ' A device with neither request nor sync checked uses the cyclic port mSerialPortCyc. All
         ' other devices use mSerialPort. _close forces a close whatever the current state.
         If mCheckRequest(_index).Checked = False And mCheckSynchronous(_index).Checked = False Then
-            ret1 = PortOpenCyc(_index)
+            Call PortOpenCyc(_index)
         Else
-            ret2 = PortOpenEnq(_index, _close)
+            Call PortOpenEnq(_index, _close)
         End If
     End Sub
 
@@ -648,11 +647,9 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ReadyDataLog(ByVal _index As Integer)
-        Dim t As String
+        Dim t As String = CAPTION_LOGTITLE & "," & mTextDeviceName(_index).Text & " " & mTextDisp1Name(_index).Text & _
+                          "," & mTextDeviceName(_index).Text & " " & mTextDisp2Name(_index).Text
         Dim i As Integer
-        Dim columns() As String = New String(7) {"No,日付,時間,", mTextDeviceName(_index).Text, " ", mTextDisp1Name(_index).Text, _
-                                  ",", mTextDeviceName(_index).Text, " ", mTextDisp2Name(_index).Text}
-        t = String.Concat(columns)
         Try
             If mCheckDataLog(_index).Checked Then
                 ' Device 0's log also carries the columns of every synced device that has logging
@@ -662,8 +659,7 @@ Partial Public Class frmMain
                 If _index = 0 Then
                     For i = 1 To MAX_DEVICE_INDEX
                         If mDataLog(i).Synchronous AndAlso mCheckDataLog(i).Checked Then
-                            columns = New String(8) {t, ",", mTextDeviceName(i).Text, " ", mTextDisp1Name(i).Text, ",", mTextDeviceName(i).Text, " ", mTextDisp2Name(i).Text}
-                            t = String.Concat(columns)
+                            t = t & "," & mTextDeviceName(i).Text & " " & mTextDisp1Name(i).Text & "," & mTextDeviceName(i).Text & " " & mTextDisp2Name(i).Text
                         End If
                     Next i
                     mDataLog(0).LogStart(t)
