@@ -278,6 +278,11 @@ Public Class clsDataLog
         mFileTitle = mMyName & "_" & mDateTime.ToString("yyyyMMddHHmmss")
     End Sub
 
+    ''' <summary>The current file's title: the base title, and -N from the second file on.</summary>
+    Private Function NumberedFileTitle() As String
+        Return If(mFileNum > 1, mFileTitle & "-" & mFileNum.ToString, mFileTitle)
+    End Function
+
     Public Function LogStart(Optional ByVal _title As String = "") As Boolean
         Dim mLogStartFlag As Boolean = False
 
@@ -299,7 +304,7 @@ Public Class clsDataLog
 
             ' This sets mFileName, which WriteData writes to: the file of the current number, so a
             ' continued log goes on in its last -N file.
-            mLogStartFlag = CheckFileName(If(mFileNum > 1, mFileTitle & "-" & mFileNum.ToString, mFileTitle), mLogSettings.SaveFolder, mFileExt, mFileName)
+            mLogStartFlag = CheckFileName(NumberedFileTitle(), mLogSettings.SaveFolder, mFileExt, mFileName)
 
             If _title <> "" Then
                 If mLogStartFlag = True Then
@@ -323,8 +328,6 @@ Public Class clsDataLog
         Dim mDate As String = ""
         Dim mTime As String = ""
 
-        Dim fileTitle As String = ""
-
         ' Returns an empty string on failure, otherwise the date and time written to the row.
         WriteData = ""
 
@@ -345,9 +348,7 @@ Public Class clsDataLog
             ' and so on; with title T the next files are T-2.csv, T-3.csv.
             If (mDataCount Mod MAX_DATA_COUNT = 0) Then
                 mFileNum += 1
-                ' The base title stays unchanged so suffixes never stack.
-                fileTitle = mFileTitle & "-" & mFileNum.ToString
-                CheckFileName(fileTitle, mLogSettings.SaveFolder, mFileExt, mFileName)
+                CheckFileName(NumberedFileTitle(), mLogSettings.SaveFolder, mFileExt, mFileName)
             End If
 
         Catch ex As Exception
